@@ -195,8 +195,14 @@ Public Class Form1
         ' Process does not close that program.
         proc.StartInfo.UseShellExecute = True
         proc.StartInfo.RedirectStandardOutput = False
-        proc.Start()
-        proc.Dispose()
+        Try
+            proc.Start()
+        Catch ex As Exception
+            Return False
+        Finally
+            proc.Dispose()
+        End Try
+        Return True
 
     End Function
 
