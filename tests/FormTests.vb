@@ -112,4 +112,20 @@ Public Class FormTests
         Assert.NotEqual(form.stripUrlNorverel("http://example.com/"), form.stripUrlNorverel("http://other.com/"))
     End Sub
 
+    <Fact>
+    Public Sub ViewButtonsOpenTheCrawlLog()
+        Dim root = "http://127.0.0.1:" & FreePort() & "/"
+        Using site = ServeSite(root)
+            Dim form = Crawl(root)
+            For Each button In {form.Button3, form.Button4}
+                button.PerformClick()
+                Dim log = Sitemap_Generator.My.MyProject.Forms.FormNorverelSpider
+                Assert.True(log.Visible)
+                Assert.Contains("1A - " & root & "a.html" & vbLf & "1B - " & root & "a.html", log.RichTextBox1.Text)
+                Assert.Contains("2B - " & root & "sub/b.html", log.RichTextBox1.Text)
+                log.Close()
+            Next
+        End Using
+    End Sub
+
 End Class
