@@ -421,7 +421,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        System.Diagnostics.Process.Start("http://www.solnetia.com/")
+        ShellExecute("http://www.solnetia.com/")
         FormNorverelVersion.Show()
     End Sub
 

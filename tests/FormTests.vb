@@ -128,4 +128,13 @@ Public Class FormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub HelpAndVersionOpensTheVersionForm()
+        Form1().Button2.PerformClick()
+        Dim version = Sitemap_Generator.My.MyProject.Forms.FormNorverelVersion
+        Assert.True(version.Visible)
+        Assert.Contains(FileVersionInfo.GetVersionInfo(GetType(Sitemap_Generator.Form1).Assembly.Location).FileVersion, version.Label1.Text)
+        version.Close()
+    End Sub
+
 End Class
