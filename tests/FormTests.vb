@@ -65,37 +65,37 @@ Public Class FormTests
         Return listener
     End Function
 
-    Private Shared Function Crawl(ByVal root As String) As Sitemap_Generator.Form1
+    Private Shared Function CrawlLocalSite() As Sitemap_Generator.Form1
         Dim form = Form1()
-        form.TextBox1.Text = root
-        form.Button1.PerformClick()
+        form.TextBox1.Text = "http://127.0.0.1:" & FreePort() & "/"
+        Using site = ServeSite(form.TextBox1.Text)
+            form.Button1.PerformClick()
+        End Using
         Return form
     End Function
 
     <Fact>
     Public Sub CrawlListsTheSameSitePagesAndSavesBothFiles()
-        Dim root = "http://127.0.0.1:" & FreePort() & "/"
-        Using site = ServeSite(root)
-            Dim form = Crawl(root)
-            Dim pages = {root & "a.html", root & "sub/b.html", root, root & "sub/c.html"}
+        Dim form = CrawlLocalSite()
+        Dim root = form.TextBox1.Text
+        Dim pages = {root & "a.html", root & "sub/b.html", root, root & "sub/c.html"}
 
-            Assert.Equal(String.Join(vbLf, pages) & vbLf, form.RichTextBox2.Text.Replace(vbCr, ""))
-            Assert.Equal("4", form.Label6.Text)
-            Assert.Equal("Tom &amp; Jerry", form.Label4.Text)
-            Assert.True(form.Button3.Enabled AndAlso form.Button4.Enabled)
+        Assert.Equal(String.Join(vbLf, pages) & vbLf, form.RichTextBox2.Text.Replace(vbCr, ""))
+        Assert.Equal("4", form.Label6.Text)
+        Assert.Equal("Tom &amp; Jerry", form.Label4.Text)
+        Assert.True(form.Button3.Enabled AndAlso form.Button4.Enabled)
 
-            Dim folder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SolneTia"
-            Dim html = IO.File.ReadAllText(folder & "\sitemap.html")
-            Dim resources = Sitemap_Generator.My.Resources.ResourceManager
-            Assert.StartsWith(resources.GetString("sitemap_part_1"), html)
-            Assert.EndsWith(resources.GetString("sitemap_part_3"), html.TrimEnd())
-            Assert.Contains("<h2>Tom &amp; Jerry</h2>", html)
-            For Each page In pages
-                Assert.Single(Text.RegularExpressions.Regex.Matches(html, "class=""lurlMek""><a href=""" & page & """"))
-            Next
-            Assert.Equal(pages.Length, Text.RegularExpressions.Regex.Matches(html, "class=""lurlMek""><a href=""http").Count)
-            Assert.Equal(pages, IO.File.ReadAllLines(folder & "\urllist.txt").Where(Function(line) line <> ""))
-        End Using
+        Dim folder = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SolneTia"
+        Dim html = IO.File.ReadAllText(folder & "\sitemap.html")
+        Dim resources = Sitemap_Generator.My.Resources.ResourceManager
+        Assert.StartsWith(resources.GetString("sitemap_part_1"), html)
+        Assert.EndsWith(resources.GetString("sitemap_part_3"), html.TrimEnd())
+        Assert.Contains("<h2>Tom &amp; Jerry</h2>", html)
+        For Each page In pages
+            Assert.Single(Text.RegularExpressions.Regex.Matches(html, "class=""lurlMek""><a href=""" & page & """"))
+        Next
+        Assert.Equal(pages.Length, Text.RegularExpressions.Regex.Matches(html, "class=""lurlMek""><a href=""http").Count)
+        Assert.Equal(pages, IO.File.ReadAllLines(folder & "\urllist.txt").Where(Function(line) line <> ""))
     End Sub
 
     <Fact>
@@ -114,18 +114,16 @@ Public Class FormTests
 
     <Fact>
     Public Sub ViewButtonsOpenTheCrawlLog()
-        Dim root = "http://127.0.0.1:" & FreePort() & "/"
-        Using site = ServeSite(root)
-            Dim form = Crawl(root)
-            For Each button In {form.Button3, form.Button4}
-                button.PerformClick()
-                Dim log = Sitemap_Generator.My.MyProject.Forms.FormNorverelSpider
-                Assert.True(log.Visible)
-                Assert.Contains("1A - " & root & "a.html" & vbLf & "1B - " & root & "a.html", log.RichTextBox1.Text)
-                Assert.Contains("2B - " & root & "sub/b.html", log.RichTextBox1.Text)
-                log.Close()
-            Next
-        End Using
+        Dim form = CrawlLocalSite()
+        Dim root = form.TextBox1.Text
+        For Each button In {form.Button3, form.Button4}
+            button.PerformClick()
+            Dim log = Sitemap_Generator.My.MyProject.Forms.FormNorverelSpider
+            Assert.True(log.Visible)
+            Assert.Contains("1A - " & root & "a.html" & vbLf & "1B - " & root & "a.html", log.RichTextBox1.Text)
+            Assert.Contains("2B - " & root & "sub/b.html", log.RichTextBox1.Text)
+            log.Close()
+        Next
     End Sub
 
     <Fact>
