@@ -369,9 +369,9 @@ Public Class Form1
 
             While match.Success
                 Dim s As String = match.Groups(1).Value
-                If Not s.Contains("http://") AndAlso Not s.Contains("www") Then
-                    Dim nUri As New Uri(bUri, s)
-                    s = nUri.ToString
+                If Not s.StartsWith("http://") AndAlso Not s.StartsWith("www.") Then
+                    Dim nUri As Uri = Nothing
+                    If Uri.TryCreate(bUri, s, nUri) Then s = nUri.ToString
                 End If
                 If Not arrUrls.Contains(s) Then arrUrls.Add(s)
                 match = match.NextMatch()
