@@ -229,6 +229,7 @@ Public Class Form1
         Dim ln0, ln1, ln2, ln3, ln4 As String
 
         For Each norverelProcessUrl As String In RichTextBox2.Lines
+            If norverelProcessUrl = "" Then Continue For
 
             ln0 = "<tr><td class=""lurlMek""><a href="""
             ln1 = """ title="""
@@ -259,6 +260,7 @@ Public Class Form1
         RichTextBox4.Clear()
 
         For Each norverelProcessUrl As String In RichTextBox2.Lines
+            If norverelProcessUrl = "" Then Continue For
             RichTextBox4.AppendText(norverelProcessUrl & Environment.NewLine)
         Next
 
@@ -266,7 +268,7 @@ Public Class Form1
 
         Dim NorverelSWTxt As System.IO.StreamWriter
         NorverelSWTxt = My.Computer.FileSystem.OpenTextFileWriter(pathToNorverelUrlList, False)
-        NorverelSWTxt.WriteLine(RichTextBox4.Text)
+        NorverelSWTxt.Write(RichTextBox4.Text)
         NorverelSWTxt.Close()
 
         ShellExecute(pathToNorverelUrlList)
