@@ -103,7 +103,7 @@ Public Class Form1
         Dim count As Integer = 0
         Dim norverelSitemap_part_1 As String
         Dim norverelSitemap_part_3 As String
-        Dim norverelRrlName As String
+        Dim norverelResourceName As String
         Dim client As New System.Net.WebClient
         Dim norverelRtxt As String = client.DownloadString(TextBox1.Text)
         Dim norverelUrlTitle As String = System.Text.RegularExpressions.Regex.Match(norverelRtxt, "\<title\b[^>]*\>\s*(?<Title>[\s\S]*?)\</title\>", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Groups("Title").Value
@@ -152,15 +152,15 @@ Public Class Form1
 
         ' The sitemap is the first resource part, the generated body, then the third resource
         ' part, in that order.
-        norverelRrlName = "sitemap_part_1"
-        norverelSitemap_part_1 = My.Resources.ResourceManager.GetObject(norverelRrlName)
+        norverelResourceName = "sitemap_part_1"
+        norverelSitemap_part_1 = My.Resources.ResourceManager.GetObject(norverelResourceName)
 
         RichTextBox3.AppendText(norverelSitemap_part_1)
 
         sitemap_part_2(count)
 
-        norverelRrlName = "sitemap_part_3"
-        norverelSitemap_part_3 = My.Resources.ResourceManager.GetObject(norverelRrlName)
+        norverelResourceName = "sitemap_part_3"
+        norverelSitemap_part_3 = My.Resources.ResourceManager.GetObject(norverelResourceName)
 
         RichTextBox3.AppendText(norverelSitemap_part_3)
 
