@@ -277,23 +277,21 @@ Public Class Form1
 
     End Sub
     Public Function stripUrlNorverel(ByVal norverelProcessUrl As String) As String
-        Dim norverelUrlTitle As String = ""
+        Dim norverelStrippedUrl As String = ""
 
         If norverelProcessUrl.ToUpper.Contains("HTTP://") Then
-            norverelUrlTitle = norverelProcessUrl.ToUpper.Replace("HTTP://", "")
+            norverelStrippedUrl = norverelProcessUrl.ToUpper.Replace("HTTP://", "")
         Else
-            norverelUrlTitle = norverelProcessUrl.ToUpper
+            norverelStrippedUrl = norverelProcessUrl.ToUpper
         End If
 
         If norverelProcessUrl.ToUpper.Contains("WWW.") Then
-            norverelUrlTitle = norverelUrlTitle.ToUpper.Replace("WWW.", "")
+            norverelStrippedUrl = norverelStrippedUrl.ToUpper.Replace("WWW.", "")
         Else
-            norverelUrlTitle = norverelUrlTitle.ToUpper
+            norverelStrippedUrl = norverelStrippedUrl.ToUpper
         End If
 
-        Dim norverelUrlString As String = norverelUrlTitle.Split(".")(0)
-
-        Return norverelUrlString
+        Return norverelStrippedUrl.Split(".")(0)
 
     End Function
 
