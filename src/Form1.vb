@@ -305,16 +305,16 @@ Public Class Form1
 
         Dim aReturn As New ArrayList
 
-        Dim a1 As ArrayList = GrabUrls(url)
-        Dim a2 As New ArrayList
+        Dim aLevel As ArrayList = GrabUrls(url)
+        Dim aNew As New ArrayList
 
-        aReturn.AddRange(a1)
+        aReturn.AddRange(aLevel)
 
         If depth < 1 Then Return aReturn
 
         For i As Integer = 1 To depth
             Dim j As Integer = 0
-            For Each s As String In a1
+            For Each s As String In aLevel
 
                 If ProgressBar1.Value <= 97 Then
                     ProgressBar1.Value += 3
@@ -332,7 +332,7 @@ Public Class Form1
                 Label2.Text = s
                 Label6.Text = j
                 Me.Update()
-                Dim a3 As ArrayList = GrabUrls(s, aReturn, a2)
+                Dim aFound As ArrayList = GrabUrls(s, aReturn, aNew)
                 RichTextBox1.AppendText(j & "B - " & s & Environment.NewLine)
                 RichTextBox1.ScrollToCaret()
                 RichTextBox4.AppendText(j & "B - " & s & Environment.NewLine)
@@ -340,13 +340,13 @@ Public Class Form1
                 Label2.Text = s
                 Label6.Text = j
                 Me.Update()
-                a2.AddRange(a3)
+                aNew.AddRange(aFound)
             Next
             ' The newly found links become the pages to visit on the next level and join the
             ' result only after the level is finished.
-            a1 = a2
-            aReturn.AddRange(a2)
-            a2 = New ArrayList
+            aLevel = aNew
+            aReturn.AddRange(aNew)
+            aNew = New ArrayList
         Next
         Return aReturn
 
