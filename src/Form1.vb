@@ -226,7 +226,7 @@ Public Class Form1
         RichTextBox3.AppendText("<table cellpadding=""0"" cellspacing=""0"" border=""0"" width=""100%"">" & Environment.NewLine)
 
 
-        Dim ln0, ln1, ln2, ln3, ln4 As String
+        Dim ln0, ln1, ln2, ln3 As String
 
         For Each norverelProcessUrl As String In RichTextBox2.Lines
             If norverelProcessUrl = "" Then Continue For
@@ -238,9 +238,7 @@ Public Class Form1
 
             Dim encodedUrl As String = HtmlText(norverelProcessUrl)
 
-            ln4 = ln0 & encodedUrl & ln1 & encodedUrl & ln2 & encodedUrl & ln3
-
-            RichTextBox3.AppendText(ln4 & Environment.NewLine)
+            RichTextBox3.AppendText(ln0 & encodedUrl & ln1 & encodedUrl & ln2 & encodedUrl & ln3 & Environment.NewLine)
 
         Next
 
